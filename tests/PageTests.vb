@@ -36,7 +36,9 @@ Public Class PageTests
         Return Regex.Match(page, "<span id=""lblErrMsg""[^>]*>([^<]*)</span>").Groups(1).Value
     End Function
 
+    ' Join dates are posted only once YES has shown them, as in a browser.
     Private Shared Function Refresh(ByVal page As String, ByVal ParamArray fields As String()) As String
+        If fields.Contains("YES") Then page = Post(page, "RdBut$0", "RdBut", "YES")
         Return Post(page, "", {"btnRefresh2", "Refresh"}.Concat(fields).ToArray())
     End Function
 
@@ -95,7 +97,9 @@ Public Class PageTests
         Dim page = Post(Refresh(Open(), BothBranches), "", "btnAdd", "Add", "chkCust$1", "C002", "chkCust$2", "C004")
         Assert.Contains("<SCRIPT LANGUAGE=javascript>window.opener.document.forms(0).submit();self.close();</SCRIPT>", page)
         Dim basket As New Data.DataSet
-        basket.ReadXml(New StreamReader(BasketFile))
+        Using reader As New StreamReader(BasketFile)
+            basket.ReadXml(reader)
+        End Using
         Assert.Equal({"C002=60123456789/60198765432", "C004=601234567893"}, basket.Tables(0).Rows.Cast(Of Data.DataRow)().Select(Function(r) r("RecipientId") & "=" & r("ContactNo")).ToArray())
     End Sub
 
@@ -118,9 +122,7 @@ Public Class PageTests
     <InlineData("Join Date :Date From cannot more than Date To!", "RdBut", "YES", "txtJoinDateFrm", "2021-01-01", "txtJoinDateTo", "2020-01-01", "chkBranch$0", "KL")>
     <InlineData("No data found on the selection!", "txtBrithDateFrm", "2000-01-01", "txtBrithDateTo", "2001-01-01", "chkBranch$0", "KL")>
     Public Sub RefreshSaysWhyNothingIsListed(ByVal message As String, ByVal ParamArray fields As String())
-        Dim page = Open()
-        If fields.Contains("YES") Then page = Post(page, "RdBut$0", "RdBut", "YES")
-        page = Refresh(page, fields)
+        Dim page = Refresh(Open(), fields)
         Assert.Equal(message, ErrMsg(page))
         Assert.Empty(Items(page, "chkCust"))
     End Sub
@@ -132,9 +134,7 @@ Public Class PageTests
     <InlineData("C001 C002", "txtBrithDateFrm", "1980-05-01", "txtBrithDateTo", "1990-07-20", "chkBranch$0", "KL", "chkBranch$1", "PENANG")>
     <InlineData("C001 C002", "RdBut", "YES", "txtJoinDateFrm", "2020-01-15", "txtJoinDateTo", "2021-06-01", "chkBranch$0", "KL", "chkBranch$1", "PENANG")>
     Public Sub RefreshFiltersCustomers(ByVal codes As String, ByVal ParamArray fields As String())
-        Dim page = Open()
-        If fields.Contains("YES") Then page = Post(page, "RdBut$0", "RdBut", "YES")
-        page = Refresh(page, fields)
+        Dim page = Refresh(Open(), fields)
         Assert.Equal(codes, String.Join(" ", Regex.Matches(page, "<input id=""chkCust_\d+""[^>]* value=""([^""]*)""").Cast(Of Match)().Select(Function(m) m.Groups(1).Value)))
     End Sub
 End Class
