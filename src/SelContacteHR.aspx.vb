@@ -198,19 +198,19 @@ Partial Public Class form_PhoneBook_SelContacteHR
 
     Private Sub populateCustNo()
         Dim strBranch As String
-        Dim strCust As String
-        Dim strCust1 As String
-        Dim strCust2 As String
+        Dim strBirthDate As String
+        Dim strCategory As String
+        Dim strJoinDate As String
         Dim strRace As String
         Dim strSQL As String
         Dim dsData As DataSet
         Dim intCnt As Integer
 
         strBranch = ""
-        strCust1 = ""
+        strCategory = ""
         strRace = ""
-        strCust2 = ""
-        strCust = ""
+        strJoinDate = ""
+        strBirthDate = ""
         strSQL = ""
 
         dsData = New DataSet
@@ -226,10 +226,10 @@ Partial Public Class form_PhoneBook_SelContacteHR
         If RdButCustCategory.Items(2).Selected = False Then
             For intCnt = 0 To RdButCustCategory.Items.Count - 2
                 If RdButCustCategory.Items(intCnt).Selected Then
-                    strCust1 = strCust1 & QuoteLiteral(RdButCustCategory.Items(intCnt).Value) & ","
+                    strCategory = strCategory & QuoteLiteral(RdButCustCategory.Items(intCnt).Value) & ","
                 End If
             Next
-            strCust1 = " and category in (" & strCust1.Substring(0, strCust1.Length - 1) & ")"
+            strCategory = " and category in (" & strCategory.Substring(0, strCategory.Length - 1) & ")"
 
         End If
 
@@ -243,16 +243,16 @@ Partial Public Class form_PhoneBook_SelContacteHR
         End If
 
         If txtBrithDateFrm.Text <> "" And txtBrithDateTo.Text <> "" Then
-            strCust = " and date(DOB)>='" & Format(CDate(txtBrithDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(DOB)<='" & Format(CDate(txtBrithDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
+            strBirthDate = " and date(DOB)>='" & Format(CDate(txtBrithDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(DOB)<='" & Format(CDate(txtBrithDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
         End If
 
         If RdBut.SelectedValue = "YES" Then
-            strCust2 = " and date(SignUpDate)>='" & Format(CDate(txtJoinDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(SignUpDate)<='" & Format(CDate(txtJoinDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
+            strJoinDate = " and date(SignUpDate)>='" & Format(CDate(txtJoinDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(SignUpDate)<='" & Format(CDate(txtJoinDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
         End If
 
         strSQL = " SELECT custcode,concat(hpno,'  ( ',custname,' - ',custcode,' )') as cust " & _
                     " FROM tpwbbs.custmaster c where hpno<>'' and hpno is not null and " & _
-                    " ((length(hpno)>12 and hpno like '%/%') or (length(hpno)=12 and hpno not like '%/%')) " & strCust & strCust2 & strRace & strCust1 & strBranch
+                    " ((length(hpno)>12 and hpno like '%/%') or (length(hpno)=12 and hpno not like '%/%')) " & strBirthDate & strJoinDate & strRace & strCategory & strBranch
 
 
         dsData = Common.SelectQuery(strSQL, Common.Conn)
