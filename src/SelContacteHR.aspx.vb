@@ -243,11 +243,11 @@ Partial Public Class form_PhoneBook_SelContacteHR
         End If
 
         If txtBrithDateFrm.Text <> "" And txtBrithDateTo.Text <> "" Then
-            strBirthDate = " and date(DOB)>='" & Format(CDate(txtBrithDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(DOB)<='" & Format(CDate(txtBrithDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
+            strBirthDate = " and date(DOB)>='" & Format(CDate(txtBrithDateFrm.Text.Trim), "yyyy-MM-dd") & "' and date(DOB)<='" & Format(CDate(txtBrithDateTo.Text.Trim), "yyyy-MM-dd") & "'"
         End If
 
         If RdBut.SelectedValue = "YES" Then
-            strJoinDate = " and date(SignUpDate)>='" & Format(CDate(txtJoinDateFrm.Text.ToString.Trim), "yyyy-MM-dd") & "' and date(SignUpDate)<='" & Format(CDate(txtJoinDateTo.Text.ToString.Trim), "yyyy-MM-dd") & "'"
+            strJoinDate = " and date(SignUpDate)>='" & Format(CDate(txtJoinDateFrm.Text.Trim), "yyyy-MM-dd") & "' and date(SignUpDate)<='" & Format(CDate(txtJoinDateTo.Text.Trim), "yyyy-MM-dd") & "'"
         End If
 
         strSQL = " SELECT custcode,concat(hpno,'  ( ',custname,' - ',custcode,' )') as cust " & _
@@ -296,14 +296,14 @@ Partial Public Class form_PhoneBook_SelContacteHR
         End If
 
         If txtBrithDateFrm.Text <> "" Then
-            If IsDate(txtBrithDateFrm.Text.ToString.Trim) = False Then
+            If IsDate(txtBrithDateFrm.Text.Trim) = False Then
                 lblErrMsg.Text = "Please key in valid brith date from first!"
                 Return False
             End If
         End If
 
         If txtBrithDateTo.Text <> "" Then
-            If IsDate(txtBrithDateTo.Text.ToString.Trim) = False Then
+            If IsDate(txtBrithDateTo.Text.Trim) = False Then
                 lblErrMsg.Text = "Please key in valid brith date to first!"
                 Return False
             End If
@@ -320,7 +320,7 @@ Partial Public Class form_PhoneBook_SelContacteHR
         End If
 
         If txtBrithDateTo.Text <> "" And txtBrithDateFrm.Text <> "" Then
-            If Format(CDate(txtBrithDateFrm.Text.ToString.Trim), "yyyy-MM-dd") > Format(CDate(txtBrithDateTo.Text.ToString.Trim), "yyyy-MM-dd") Then
+            If Format(CDate(txtBrithDateFrm.Text.Trim), "yyyy-MM-dd") > Format(CDate(txtBrithDateTo.Text.Trim), "yyyy-MM-dd") Then
                 lblErrMsg.Text = "Brith Date :Date From cannot more than Date To!"
                 Return False
             End If
@@ -328,12 +328,12 @@ Partial Public Class form_PhoneBook_SelContacteHR
 
         If RdBut.SelectedValue = "YES" Then
 
-            If IsDate(txtJoinDateFrm.Text.ToString.Trim) = False Then
+            If IsDate(txtJoinDateFrm.Text.Trim) = False Then
                 lblErrMsg.Text = "Please key in valid join date from first!"
                 Return False
             End If
 
-            If IsDate(txtJoinDateTo.Text.ToString.Trim) = False Then
+            If IsDate(txtJoinDateTo.Text.Trim) = False Then
                 lblErrMsg.Text = "Please key in valid join date to first!"
                 Return False
             End If
@@ -348,7 +348,7 @@ Partial Public Class form_PhoneBook_SelContacteHR
                 Return False
             End If
 
-            If Format(CDate(txtJoinDateFrm.Text.ToString.Trim), "yyyy-MM-dd") > Format(CDate(txtJoinDateTo.Text.ToString.Trim), "yyyy-MM-dd") Then
+            If Format(CDate(txtJoinDateFrm.Text.Trim), "yyyy-MM-dd") > Format(CDate(txtJoinDateTo.Text.Trim), "yyyy-MM-dd") Then
                 lblErrMsg.Text = "Join Date :Date From cannot more than Date To!"
                 Return False
             End If
