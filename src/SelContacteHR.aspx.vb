@@ -278,16 +278,13 @@ Partial Public Class form_PhoneBook_SelContacteHR
     End Sub
 
     Private Function checkDataValid() As Boolean
-        Dim intCnt As Integer
         Dim intCntC As Integer
-        intCnt = 0
         intCntC = 0
         Dim li As ListItem
         For Each li In chkBranch.Items
             If li.Selected = False Then
                 intCntC = intCntC + 1
             End If
-            intCnt = intCnt + 1
         Next
 
         If intCntC = chkBranch.Items.Count Then
