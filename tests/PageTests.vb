@@ -55,7 +55,7 @@ Public Class PageTests
     Public Sub AllBoxesTickAndClearBranchesAndRaces()
         Dim page = Post(Open(), "chkBranchAll$0", "chkBranchAll$0", "All")
         Assert.Equal({"KL", "PENANG"}, Ticked(page, "chkBranch"))
-        Assert.Empty(Ticked(Post(page, "chkBranchAll$0", "chkBranch$0", "KL", "chkBranch$1", "PENANG"), "chkBranch"))
+        Assert.Empty(Ticked(Post(page, "chkBranchAll$0", BothBranches), "chkBranch"))
         Assert.Equal({"CHINESE", "MALAY"}, Ticked(Post(Open(), "chkRaceAll$0", "chkRaceAll$0", "All"), "chkRace"))
     End Sub
 
